@@ -54,9 +54,6 @@ Public Class MenuSkinTests
         End Select
     End Function
 
-    Public Shared ReadOnly Property FixedSkins As New TheoryData(Of Type) From {
-        GetType(clsMenuRenderer), GetType(clsMenuRenderer2), GetType(clsMenuRenderer3), GetType(clsMenuRenderer4)}
-
     Public Shared ReadOnly Property Skins As New TheoryData(Of Type) From {
         GetType(clsMenuRenderer), GetType(clsMenuRenderer2), GetType(clsMenuRenderer3), GetType(clsMenuRenderer4), GetType(MenuRenderer)}
 
@@ -75,7 +72,6 @@ Public Class MenuSkinTests
             File.DropDownItems.AddRange({Open, Separator})
             Bar.Items.Add(File)
             Bar.Renderer = Renderer
-            File.DropDown.Renderer = Renderer
             Form.Controls.Add(Bar)
             Form.Show()
         End Sub
