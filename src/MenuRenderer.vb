@@ -16,6 +16,7 @@ Public Class MenuRenderer
         MyBase.OnRenderToolStripBackground(e)
         Dim brushBackground As New System.Drawing.Drawing2D.LinearGradientBrush(e.AffectedBounds, My.Settings.Colours3, My.Settings.Colours4, System.Drawing.Drawing2D.LinearGradientMode.Horizontal)
         e.Graphics.FillRectangle(brushBackground, e.AffectedBounds)
+        brushBackground.Dispose()
     End Sub
 
     'menus left background !!!
@@ -45,6 +46,11 @@ Public Class MenuRenderer
         e.Graphics.FillRectangle(brushshadow, Marginbounds1)
 
         e.Graphics.DrawRectangle(shadowPen, r2)
+        brushLeft.Dispose()
+        shadowBrush.Dispose()
+        brushshadow.Dispose()
+        brushBackground1.Dispose()
+        shadowPen.Dispose()
     End Sub
 
     'drop down checked background !!!
@@ -60,6 +66,8 @@ Public Class MenuRenderer
             Dim brushchecked1 As New System.Drawing.SolidBrush(My.Settings.Colours12)
             e.Graphics.FillRectangle(brushchecked, bounds)
             e.Graphics.FillRectangle(brushchecked1, bounds1)
+            brushchecked.Dispose()
+            brushchecked1.Dispose()
             e.Graphics.DrawImage(e.Image, New Point(5, 3))
 
         Else
@@ -69,6 +77,8 @@ Public Class MenuRenderer
             Dim brushchecked1 As New System.Drawing.SolidBrush(My.Settings.Colours14)
             e.Graphics.FillRectangle(brushchecked, bounds)
             e.Graphics.FillRectangle(brushchecked1, bounds1)
+            brushchecked.Dispose()
+            brushchecked1.Dispose()
             e.Graphics.DrawImage(e.Image, New Point(5, 3))
         End If
     End Sub
@@ -84,6 +94,8 @@ Public Class MenuRenderer
         Dim bounds1 As New Rectangle(32, 4, e.Item.Width - 32, 1)
         e.Graphics.FillRectangle(brushSeparator, bounds)
         e.Graphics.FillRectangle(brushSeparator1, bounds1)
+        brushSeparator.Dispose()
+        brushSeparator1.Dispose()
 
     End Sub
 
@@ -119,6 +131,8 @@ Public Class MenuRenderer
 
                 clsColors.DrawRoundedRectangle(e.Graphics, rect.Left - 1, rect.Top - 1, rect.Width, rect.Height + 1, 4, My.Settings.Colours21)
                 clsColors.DrawRoundedRectangle(e.Graphics, rect.Left - 2, rect.Top - 2, rect.Width + 2, rect.Height + 3, 4, My.Settings.Colours22)
+                brushBackground.Dispose()
+                Shadow.Dispose()
 
                 ' Nothing in this renderer sets the text back to Colours1 afterwards.
                 e.Item.ForeColor = My.Settings.Colours23
@@ -140,6 +154,8 @@ Public Class MenuRenderer
 
 
                     clsColors.DrawRoundedRectangle(e.Graphics, rect.Left - 1, rect.Top - 1, rect.Width, rect.Height + 1, 6, My.Settings.Colours27)
+                    brushBackground.Dispose()
+                    Shadow.Dispose()
 
                     e.Item.ForeColor = My.Settings.Colours28
 
@@ -158,6 +174,8 @@ Public Class MenuRenderer
                 e.Graphics.FillRectangle(brushBackground, rect)
                 clsColors.DrawRoundedRectangle(e.Graphics, rect.Left - 1, rect.Top - 1, rect.Width, rect.Height + 1, 4, My.Settings.Colours32)
                 clsColors.DrawRoundedRectangle(e.Graphics, rect.Left - 2, rect.Top - 2, rect.Width + 2, rect.Height + 3, 4, System.Drawing.Color.White)
+                brushBackground.Dispose()
+                Shadow.Dispose()
                 e.Item.ForeColor = Color.Black
             End If
 

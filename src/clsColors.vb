@@ -35,5 +35,6 @@ Module clsColors
 
         objGraphics.DrawArc(myPen, arc, 90, 90)
         objGraphics.DrawLine(myPen, m_intxAxis, m_intyAxis + CInt(m_diameter / 2), m_intxAxis, m_intyAxis + m_intHeight - CInt(m_diameter / 2))
+        myPen.Dispose()
     End Sub
 End Module

@@ -31,6 +31,7 @@ Public Class clsMenuRenderer2
         Dim ToplinearGradientBrush As _
         New LinearGradientBrush(e.AffectedBounds, Color.IndianRed, Color.Transparent, LinearGradientMode.Horizontal)
         e.Graphics.FillRectangle(ToplinearGradientBrush, e.AffectedBounds)
+        ToplinearGradientBrush.Dispose()
     End Sub
 
     'Render Image Margins
@@ -61,6 +62,10 @@ Public Class clsMenuRenderer2
         e.Graphics.FillRectangle(imageLineRight, imageLineRightRectangle)
 
         e.Graphics.DrawRectangle(borderPen, borderRectangle)
+        backgroundImageMargin.Dispose()
+        imageLine.Dispose()
+        imageLineRight.Dispose()
+        borderPen.Dispose()
     End Sub
 
     'Render checked items
@@ -79,6 +84,8 @@ Public Class clsMenuRenderer2
 
             e.Graphics.FillRectangle(checkFillBrush, checkRectangle)
             e.Graphics.FillRectangle(checkBrush, checkFillRectangle)
+            checkFillBrush.Dispose()
+            checkBrush.Dispose()
 
             ' No size is passed, so the image is not fitted to the box.
             e.Graphics.DrawImage(e.Image, New System.Drawing.Point(5, 3))
@@ -92,6 +99,8 @@ Public Class clsMenuRenderer2
 
             e.Graphics.FillRectangle(checkFillBrush, checkRectangle)
             e.Graphics.FillRectangle(checkBrush, checkFillRectangle)
+            checkFillBrush.Dispose()
+            checkBrush.Dispose()
 
             e.Graphics.DrawImage(e.Image, New System.Drawing.Point(5, 3))
         End If
@@ -112,6 +121,8 @@ Public Class clsMenuRenderer2
 
         e.Graphics.FillRectangle(brush1, rectangle1)
         e.Graphics.FillRectangle(brush2, rectangle2)
+        brush1.Dispose()
+        brush2.Dispose()
     End Sub
 
     Protected Overrides Sub OnRenderArrow(ByVal e As System.Windows.Forms.ToolStripArrowRenderEventArgs)
@@ -140,6 +151,8 @@ Public Class clsMenuRenderer2
                 ' item.
                 DrawRoundedRectangle(e.Graphics, rectangle1.Left - 1, rectangle1.Top - 1, rectangle1.Width, rectangle1.Height + 1, 4, Color.WhiteSmoke)
                 DrawRoundedRectangle(e.Graphics, rectangle1.Left - 2, rectangle1.Top - 2, rectangle1.Width + 2, rectangle1.Height + 3, 4, Color.White)
+                linearGradientBrush1.Dispose()
+                solidbrush1.Dispose()
 
                 e.Item.ForeColor = Color.Black
             ElseIf e.Item.IsOnDropDown = True AndAlso e.Item.Selected = True Then
@@ -156,6 +169,8 @@ Public Class clsMenuRenderer2
                 e.Graphics.FillRectangle(linearGradientBrush1, rectangle1)
                 ' A single rim with 6 px corners, unlike the double 4 px rim on top-level items.
                 DrawRoundedRectangle(e.Graphics, rectangle1.Left - 1, rectangle1.Top - 1, rectangle1.Width, rectangle1.Height + 1, 6, Color.White)
+                linearGradientBrush1.Dispose()
+                solidbrush1.Dispose()
 
 
                 e.Item.ForeColor = Color.Black
@@ -175,6 +190,8 @@ Public Class clsMenuRenderer2
                 e.Graphics.FillRectangle(linearGradientBrush1, rectangle1)
                 DrawRoundedRectangle(e.Graphics, rectangle1.Left - 1, rectangle1.Top - 1, rectangle1.Width, rectangle1.Height + 1, 4, Color.WhiteSmoke)
                 DrawRoundedRectangle(e.Graphics, rectangle1.Left - 2, rectangle1.Top - 2, rectangle1.Width + 2, rectangle1.Height + 3, 4, Color.White)
+                linearGradientBrush1.Dispose()
+                solidbrush1.Dispose()
 
 
                 e.Item.ForeColor = Color.Black

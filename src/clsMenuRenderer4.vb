@@ -23,6 +23,7 @@ Public Class clsMenuRenderer4
 
         Dim backBrush As New LinearGradientBrush(e.AffectedBounds, Color.LawnGreen, Color.Transparent, LinearGradientMode.Horizontal)
         e.Graphics.FillRectangle(backBrush, e.AffectedBounds)
+        backBrush.Dispose()
     End Sub
     Protected Overloads Overrides Sub OnRenderImageMargin(ByVal e As System.Windows.Forms.ToolStripRenderEventArgs)
         MyBase.OnRenderImageMargin(e)
@@ -49,6 +50,11 @@ Public Class clsMenuRenderer4
         e.Graphics.FillRectangle(modeBrish, modeRectangle)
         e.Graphics.FillRectangle(backBrush3, backRectangle3)
         e.Graphics.DrawRectangle(drPen, backRectangle5)
+        backBrush.Dispose()
+        modeBrish.Dispose()
+        backBrush3.Dispose()
+        backBrush4.Dispose()
+        drPen.Dispose()
     End Sub
 
     Protected Overloads Overrides Sub OnRenderItemCheck(ByVal e As System.Windows.Forms.ToolStripItemImageRenderEventArgs)
@@ -64,6 +70,8 @@ Public Class clsMenuRenderer4
 
             e.Graphics.FillRectangle(sColor1, backRectangle4)
             e.Graphics.FillRectangle(sColor2, backRectangle5)
+            sColor1.Dispose()
+            sColor2.Dispose()
             e.Graphics.DrawImage(e.Image, New Point(5, 3))
         Else
             Dim backRectangle4 As New Rectangle(3, 1, 20, 20)
@@ -74,6 +82,8 @@ Public Class clsMenuRenderer4
 
             e.Graphics.FillRectangle(sColor1, backRectangle4)
             e.Graphics.FillRectangle(sColor2, backRectangle5)
+            sColor1.Dispose()
+            sColor2.Dispose()
 
             e.Graphics.DrawImage(e.Image, New Point(5, 3))
         End If
@@ -88,6 +98,8 @@ Public Class clsMenuRenderer4
         Dim backRectangle5 As New Rectangle(32, 4, e.Item.Width - 32, 1)
         e.Graphics.FillRectangle(sColor1, backRectangle4)
         e.Graphics.FillRectangle(sColor2, backRectangle5)
+        sColor1.Dispose()
+        sColor2.Dispose()
 
     End Sub
     Protected Overrides Sub OnRenderArrow(ByVal e As ToolStripArrowRenderEventArgs)
@@ -114,6 +126,8 @@ Public Class clsMenuRenderer4
                 e.Graphics.FillRectangle(backBrush, backRectangle)
                 clsColors.DrawRoundedRectangle(e.Graphics, backRectangle.Left - 1, backRectangle.Top - 1, backRectangle.Width, backRectangle.Height + 1, 4, Color.WhiteSmoke)
                 clsColors.DrawRoundedRectangle(e.Graphics, backRectangle.Left - 2, backRectangle.Top - 2, backRectangle.Width + 2, backRectangle.Height + 3, 4, Color.White)
+                backBrush.Dispose()
+                sColor1.Dispose()
                 e.Item.ForeColor = Color.Black
             ElseIf (e.Item.IsOnDropDown = True) AndAlso (e.Item.Selected) Then
                 Dim backRectangle As New Rectangle(4, 2, e.Item.Width - 6, e.Item.Height - 4)
@@ -123,6 +137,8 @@ Public Class clsMenuRenderer4
 
                 e.Graphics.FillRectangle(backBrush, backRectangle)
                 clsColors.DrawRoundedRectangle(e.Graphics, backRectangle.Left - 1, backRectangle.Top - 1, backRectangle.Width, backRectangle.Height + 1, 6, Color.White)
+                backBrush.Dispose()
+                sColor1.Dispose()
                 e.Item.ForeColor = Color.Black
             End If
 
@@ -137,6 +153,8 @@ Public Class clsMenuRenderer4
                 e.Graphics.FillRectangle(backBrush, backRectangle)
                 clsColors.DrawRoundedRectangle(e.Graphics, backRectangle.Left - 1, backRectangle.Top - 1, backRectangle.Width, backRectangle.Height + 1, 4, Color.WhiteSmoke)
                 clsColors.DrawRoundedRectangle(e.Graphics, backRectangle.Left - 2, backRectangle.Top - 2, backRectangle.Width + 2, backRectangle.Height + 3, 4, Color.White)
+                backBrush.Dispose()
+                sColor1.Dispose()
                 e.Item.ForeColor = Color.Black
             End If
         End If
