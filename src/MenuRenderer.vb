@@ -134,7 +134,7 @@ Public Class MenuRenderer
                 brushBackground.Dispose()
                 Shadow.Dispose()
 
-                ' Nothing in this renderer sets the text back to Colours1 afterwards.
+                ' The Else below sets the text back to Colours1 once the item is no longer selected.
                 e.Item.ForeColor = My.Settings.Colours23
 
 
@@ -160,6 +160,8 @@ Public Class MenuRenderer
                     e.Item.ForeColor = My.Settings.Colours28
 
 
+                Else
+                    e.Item.ForeColor = My.Settings.Colours1
                 End If
             End If
 
