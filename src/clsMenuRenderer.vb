@@ -114,8 +114,8 @@ Public Class clsMenuRenderer
 
         ' Starts at x 32 to clear the image margin and runs to the item's right edge; a 150 px
         ' item gets a 118 px line.
-        Dim rectangle1 As New Rectangle((32), 3, e.Item.Width - (32), 1)
-        Dim rectangle2 As New Rectangle((32), 4, e.Item.Width - (32), 1)
+        Dim rectangle1 As New Rectangle(32, 3, e.Item.Width - 32, 1)
+        Dim rectangle2 As New Rectangle(32, 4, e.Item.Width - 32, 1)
 
 
         e.Graphics.FillRectangle(brush1, rectangle1)
