@@ -29,10 +29,10 @@ Public Class clsMenuRenderer4
         MyBase.OnRenderImageMargin(e)
         Dim backBrush As New LinearGradientBrush(e.AffectedBounds, Color.GreenYellow, Color.LightGreen, LinearGradientMode.Horizontal)
 
-        Dim modeBrish As New SolidBrush(Color.LightGreen)
+        Dim lineBrush As New SolidBrush(Color.LightGreen)
         ' The line sits just right of the margin, assuming the margin starts at x = 0. A 24-pixel
         ' margin gives a green line at x = 24 and a white one at x = 25.
-        Dim modeRectangle As New Rectangle(e.AffectedBounds.Width, 2, 1, e.AffectedBounds.Height)
+        Dim lineRectangle As New Rectangle(e.AffectedBounds.Width, 2, 1, e.AffectedBounds.Height)
 
         Dim backBrush3 As New SolidBrush(Color.White)
         Dim backRectangle3 As New Rectangle(e.AffectedBounds.Width + 1, 2, 1, e.AffectedBounds.Height)
@@ -47,11 +47,11 @@ Public Class clsMenuRenderer4
         ' gradient, then the green and white lines, then the border on top.
         e.Graphics.FillRectangle(backBrush4, backRectangle4)
         e.Graphics.FillRectangle(backBrush, e.AffectedBounds)
-        e.Graphics.FillRectangle(modeBrish, modeRectangle)
+        e.Graphics.FillRectangle(lineBrush, lineRectangle)
         e.Graphics.FillRectangle(backBrush3, backRectangle3)
         e.Graphics.DrawRectangle(drPen, backRectangle5)
         backBrush.Dispose()
-        modeBrish.Dispose()
+        lineBrush.Dispose()
         backBrush3.Dispose()
         backBrush4.Dispose()
         drPen.Dispose()
